@@ -1,0 +1,50 @@
+Option Explicit On 
+
+Imports Microsoft.Win32
+Imports System.Data
+Imports System.Data.SqlClient
+
+Namespace CrystalCorral
+Public Class frmReportSource
+
+#Region "Declarations"
+    Public dt As DataTable
+#End Region
+
+    Private Sub frmReportSource_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        Call LoadDSNList()
+        Me.cbDSN.Text = frmMain.TreeView1.SelectedNode.ToolTipText.ToString
+
+    End Sub
+
+    Public Sub LoadDSNList()
+
+        Try
+            Me.cbDSN.Items.Clear()
+            Dim reg As RegistryKey
+            reg = Registry.LocalMachine.OpenSubKey("SOFTWARE\ODBC\ODBC.INI\ODBC Data Sources")
+
+            Dim sKey As String
+            ' Only machine-wide system DSNs are listed; each value name under this key is a DSN
+            ' name.
+            For Each sKey In reg.GetValueNames
+                Me.cbDSN.Items.Add(sKey)
+            Next
+            ' Sorted is on, so this picks the alphabetically first DSN and raises
+            ' SelectedIndexChanged. A missing key or an empty list throws here, and the list stays
+            ' empty.
+            Me.cbDSN.SelectedItem = Me.cbDSN.Items(0) 'set the 1st item of the drop down list as the selected item
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub cbDSN_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbDSN.SelectedIndexChanged
+        'add the DSN as tool tip text 
+        frmMain.TreeView1.SelectedNode.ToolTipText = Me.cbDSN.Text
+        frmMain.ToolStripStatusLabel3.Text = frmMain.TreeView1.SelectedNode.ToolTipText & ":" & frmMain.TreeView1.SelectedNode.Tag
+
+    End Sub
+End Class
+End Namespace
