@@ -591,6 +591,10 @@ Public Class frmMain
             crxViewer.ShowParameterPanelButton = False
             crxViewer.ShowRefreshButton = False
             crxViewer.ToolPanelView = ToolPanelViewType.None
+            ' A report node dropped onto the viewer opens the selected report in a new tab.
+            crxViewer.AllowDrop = True
+            AddHandler crxViewer.DragEnter, AddressOf crxViewer_DragEnter
+            AddHandler crxViewer.DragDrop, AddressOf crxViewer_DragDrop
             tbsp.Controls.Add(crxViewer)
             Me.Cursor = Cursors.WaitCursor
             Timer1.Enabled = True

@@ -13,8 +13,12 @@ Public Class frmReportSource
 
     Private Sub frmReportSource_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
+        ' The node keeps its own source until the user picks a DSN.
+        Dim strSource As String = frmMain.TreeView1.SelectedNode.ToolTipText.ToString
+        RemoveHandler cbDSN.SelectedIndexChanged, AddressOf cbDSN_SelectedIndexChanged
         Call LoadDSNList()
-        Me.cbDSN.Text = frmMain.TreeView1.SelectedNode.ToolTipText.ToString
+        Me.cbDSN.Text = strSource
+        AddHandler cbDSN.SelectedIndexChanged, AddressOf cbDSN_SelectedIndexChanged
 
     End Sub
 
@@ -31,9 +35,9 @@ Public Class frmReportSource
             For Each sKey In reg.GetValueNames
                 Me.cbDSN.Items.Add(sKey)
             Next
-            ' Sorted is on, so this picks the alphabetically first DSN and raises
-            ' SelectedIndexChanged. A missing key or an empty list throws here, and the list stays
-            ' empty.
+            ' Sorted is on, so this picks the alphabetically first DSN; frmReportSource_Load then
+            ' shows the node's own source in its place. A missing key or an empty list throws here,
+            ' and the list stays empty.
             Me.cbDSN.SelectedItem = Me.cbDSN.Items(0) 'set the 1st item of the drop down list as the selected item
         Catch ex As Exception
 
