@@ -6,6 +6,7 @@ Module Dialogs
 
     ''' <summary>Queues the answer to the next modal dialog that opens.</summary>
     Sub Answer(ByVal button As String, Optional ByVal text As String = Nothing)
+        answered = Nothing
         answers.Enqueue({button, text})
         timer.Start()
     End Sub

@@ -19,11 +19,16 @@ Public Class ReportListTests
         Directory.Delete(reports, True)
     End Sub
 
-    ''' <summary>Starts frmMain as My.MyApplication does; with no list the Getting Started message is answered.</summary>
+    ''' <summary>
+    ''' Starts frmMain as My.MyApplication does; with no list the Getting Started message is answered.
+    ''' Its file dialogs start in the reports' folder.
+    ''' </summary>
     Private Sub Start()
         If Not File.Exists(listFile) Then Answer("OK")
         form = My.MyProject.Forms.frmMain
         form.Show()
+        form.OpenFileDialog1.InitialDirectory = reports
+        form.SaveFileDialog1.InitialDirectory = reports
     End Sub
 
     ''' <summary>A folder holding a report, and a report at the root (the sample).</summary>
@@ -107,10 +112,10 @@ Public Class ReportListTests
         Dim saved = Path.Combine(reports, "saved-list.xml")
         Start()
         AddSampleNodes()
-        Answer("Save", saved)
+        Answer("Save", "saved-list.xml")
         form.BackupReportsListToolStripMenuItem.PerformClick()
         form.TreeView1.Nodes.Clear()
-        Answer("Open", saved)
+        Answer("Open", "saved-list.xml")
         form.RestoreReportsListToolStripMenuItem.PerformClick()
         Assert.Equal(sample, Describe())
     End Sub
@@ -120,7 +125,7 @@ Public Class ReportListTests
         Dim other = WriteReport("Orders", "SALESDB")
         Start()
         AddSampleNodes()
-        Answer("Open", other)
+        Answer("Open", "Orders.rpt")
         form.RestoreReportsListToolStripMenuItem.PerformClick()
         Assert.Equal(sample, Describe())
     End Sub
@@ -145,7 +150,7 @@ Public Class ReportListTests
         Dim stock = WriteReport("Stock", "STOCKDB")
         Start()
         MouseDownOn(Nothing)
-        Answer("Open", $"""{orders}"" ""{stock}""")
+        Answer("Open", """Orders.rpt"" ""Stock.rpt""")
         form.AddSingleReportToFolderToolStripMenuItem.PerformClick()
         Dim nodes = form.TreeView1.Nodes.Cast(Of TreeNode).ToArray()
         Assert.Equal({orders, stock}, nodes.Select(Function(n) n.Tag))
