@@ -900,7 +900,16 @@ namespace CrystalCorral
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
+				var withEventsField__TabControl1 = _TabControl1;
+				if (withEventsField__TabControl1 is not null)
+				{
+					withEventsField__TabControl1.DoubleClick -= TabControl1_DoubleClick;
+				}
 				_TabControl1 = value;
+				if (_TabControl1 is not null)
+				{
+					_TabControl1.DoubleClick += TabControl1_DoubleClick;
+				}
 			}
 		}
 
