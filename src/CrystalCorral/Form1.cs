@@ -988,6 +988,8 @@ namespace CrystalCorral
 		{
 			try
 			{
+                // Mono's TabControl fails to remove or clear pages while one holds the focus, so the tabs take it first.
+                TabControl1.Focus();
                 TabControl1.TabPages.Remove(TabControl1.SelectedTab);
             }
 			catch (Exception ex)
@@ -1296,6 +1298,7 @@ namespace CrystalCorral
     {
         try
         {
+            TabControl1.Focus();
             TabControl1.TabPages.Clear();
         }
         catch (Exception ex)
@@ -1319,6 +1322,7 @@ namespace CrystalCorral
     {
         try
         {
+            TabControl1.Focus();
             TabControl1.TabPages.Clear();
         }
         catch (Exception ex)

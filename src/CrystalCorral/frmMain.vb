@@ -521,6 +521,8 @@ Public Class frmMain
     Private Sub CloseTab_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseTab.Click
 
         Try
+            ' Mono's TabControl fails to remove a page that holds the focus, so the tabs take it first.
+            TabControl1.Focus()
             TabControl1.TabPages.Remove(TabControl1.SelectedTab)
 
         Catch ex As Exception

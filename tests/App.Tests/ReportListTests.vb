@@ -298,9 +298,9 @@ Public Class ReportListTests
         AddReportToView()
         PressKey(Keys.Enter)
         PressKey(Keys.Enter)
-        form.TabControl1.SelectedIndex = 0
         form.CloseTab.PerformClick()
         Assert.Equal(1, form.TabControl1.TabCount)
+        Assert.True(form.TabControl1.SelectedIndex < form.TabControl1.TabCount)
     End Sub
 
     ''' <summary>Drags a node over the target (Nothing: empty space) and drops it where the tree allows.</summary>

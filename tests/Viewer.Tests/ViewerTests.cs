@@ -57,6 +57,9 @@ public class ViewerTests : IDisposable
 		item.PerformClick();
 	}
 
+	/// <summary>Gives the open report's viewer the focus, as a click into the report does.</summary>
+	void FocusReport() => Assert.True(form.TabControl1.SelectedTab.Controls[0].Focus());
+
 	void Raise(object target, string method, EventArgs args) =>
 		target.GetType().GetMethod(method, BindingFlags.Instance | BindingFlags.NonPublic).Invoke(target, new object[] { args });
 
@@ -78,8 +81,10 @@ public class ViewerTests : IDisposable
 		Open(form.OpenToolStripMenuItem, orders);
 		Open(form.OpenReportToolStripMenuItem, stock);
 		Assert.Equal(2, form.TabControl1.TabCount);
+		FocusReport();
 		form.CloseToolStripMenuItem.PerformClick();
 		Assert.Single(Tabs(), "Orders @ SALESDB" + Environment.NewLine);
+		Assert.True(form.TabControl1.SelectedIndex < form.TabControl1.TabCount);
 		form.CloseTabToolStripMenuItem.PerformClick();
 		Assert.Empty(Tabs());
 		Open(form.OpenToolStripMenuItem, orders);
@@ -87,11 +92,15 @@ public class ViewerTests : IDisposable
 		Assert.Empty(Tabs());
 		Open(form.OpenToolStripMenuItem, orders);
 		Open(form.OpenToolStripMenuItem, stock);
+		FocusReport();
 		form.CloseAllToolStripMenuItem.PerformClick();
 		Assert.Empty(Tabs());
+		Assert.Equal(-1, form.TabControl1.SelectedIndex);
 		Open(form.OpenToolStripMenuItem, orders);
+		FocusReport();
 		form.CloseAllReportsToolStripMenuItem.PerformClick();
 		Assert.Empty(Tabs());
+		Assert.Equal(-1, form.TabControl1.SelectedIndex);
 	}
 
 	[Fact]
