@@ -6,6 +6,8 @@ Imports CrystalDecisions.Shared
 Namespace CrystalDecisions.CrystalReports.Engine
 
     Public Class ReportDocument
+        Inherits System.ComponentModel.Component
+
         Public ReadOnly Property DataSourceConnections As New List(Of ConnectionInfo)
         Public ReadOnly Property Database As New Database
         Public ReadOnly Property ReportDefinition As New ReportDefinition
@@ -14,12 +16,14 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Public Sub Load(ByVal filename As String)
             Dim root As XElement = XDocument.Load(filename).Root
             If root.Name <> "Report" Then Throw New FormatException(filename & " is not a report.")
-            Read(root, "")
+            Read(root, Nothing)
         End Sub
 
         Private Sub Read(ByVal report As XElement, ByVal parentServer As String)
+            Dim server = If(report.@Server, parentServer)
             DataSourceConnections.Clear()
-            DataSourceConnections.Add(New ConnectionInfo With {.ServerName = If(report.@Server, parentServer)})
+            ' A report with no server, nor a parent report's, has no data connection.
+            If server IsNot Nothing Then DataSourceConnections.Add(New ConnectionInfo With {.ServerName = server})
             Database.Tables.Clear()
             For Each table In report.<Table>
                 Database.Tables.Add(New Table With {.Name = table.@Name})
@@ -30,7 +34,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 For Each item In element.Elements()
                     If item.Name = "Subreport" Then
                         Dim subreport As New ReportDocument
-                        subreport.Read(item, DataSourceConnections(0).ServerName)
+                        subreport.Read(item, server)
                         section.ReportObjects.Add(New SubreportObject(item.@Name, subreport))
                     Else
                         section.ReportObjects.Add(New ReportObject With {.Kind = ReportObjectKind.TextObject, .Text = item.Value})
@@ -44,7 +48,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Friend Function Render() As String
             Dim text As New StringBuilder
             For Each table In Database.Tables
-                Dim server = If(table.LogOnInfo Is Nothing, DataSourceConnections(0).ServerName, table.LogOnInfo.ConnectionInfo.ServerName)
+                Dim server = If(table.LogOnInfo Is Nothing, DataSourceConnections.FirstOrDefault()?.ServerName, table.LogOnInfo.ConnectionInfo.ServerName)
                 text.AppendLine(table.Name & " @ " & server)
             Next
             For Each section In ReportDefinition.Sections
