@@ -6,7 +6,7 @@ Namespace CrystalCorral
 ''' <summary>
 ''' Main window. Each report node keeps its file path in Tag and its database server name in
 ''' ToolTipText; ViewReport and the status bar read both back from the selected node, so anything
-''' that adds report nodes must set both.
+''' that adds report nodes must set both (a report with no data connection has an empty server).
 ''' </summary>
 Public Class frmMain
 
@@ -22,6 +22,7 @@ Public Class frmMain
         Dim rpt As ReportDocument
         Dim i As Integer
         Dim MyFolderSearcher As My.Computer.FolderSystem.FolderSearcher
+        Dim strNotRead As String = ""
 
         Dim arrFilePaths As ArrayList
         Try
@@ -39,36 +40,41 @@ Public Class frmMain
             arrFilePaths = MyFolderSearcher.FindFiles(strMainPath, booSearchSubs)
 
             ' One ReportDocument is reused. It is opened for each file only to read the server
-            ' name of its first data connection.
+            ' name of its first data connection; a report with none keeps an empty server.
             rpt = New ReportDocument
 
             For i = 0 To arrFilePaths.Count - 1
 
                 ' Case-insensitive match on the last four characters; other files are skipped.
                 If UCase(Strings.Right(arrFilePaths(i), 4)) = ".RPT" Then
-                    rpt.Load(arrFilePaths(i))
+                    Try
+                        rpt.Load(arrFilePaths(i))
 
-                    If Not booParent Then
-                        TreeView1.SelectedNode.Nodes.Add(GetReportName(arrFilePaths(i)))
-                        TreeView1.SelectedNode.LastNode.Tag = arrFilePaths(i)
-                        TreeView1.SelectedNode.LastNode.ToolTipText = rpt.DataSourceConnections(0).ServerName
-                    Else
-                        TreeView1.Nodes.Add(GetReportName(arrFilePaths(i)))
-                        TreeView1.Nodes(TreeView1.Nodes.Count - 1).Tag = arrFilePaths(i)
-                        TreeView1.Nodes(TreeView1.Nodes.Count - 1).ToolTipText = rpt.DataSourceConnections(0).ServerName
-                        TreeView1.Nodes(TreeView1.Nodes.Count - 1).ContextMenuStrip = ContextMenuStrip1
-                    End If
+                        If Not booParent Then
+                            TreeView1.SelectedNode.Nodes.Add(GetReportName(arrFilePaths(i)))
+                            TreeView1.SelectedNode.LastNode.Tag = arrFilePaths(i)
+                            If rpt.DataSourceConnections.Count > 0 Then TreeView1.SelectedNode.LastNode.ToolTipText = rpt.DataSourceConnections(0).ServerName
+                        Else
+                            TreeView1.Nodes.Add(GetReportName(arrFilePaths(i)))
+                            TreeView1.Nodes(TreeView1.Nodes.Count - 1).Tag = arrFilePaths(i)
+                            If rpt.DataSourceConnections.Count > 0 Then TreeView1.Nodes(TreeView1.Nodes.Count - 1).ToolTipText = rpt.DataSourceConnections(0).ServerName
+                            TreeView1.Nodes(TreeView1.Nodes.Count - 1).ContextMenuStrip = ContextMenuStrip1
+                        End If
+                    Catch ex As Exception
+                        ' A report that cannot be read is left out, and the scan goes on.
+                        strNotRead &= vbCrLf & arrFilePaths(i)
+                    End Try
 
                 End If
 
             Next i
+            rpt.Dispose()
+            If strNotRead <> "" Then MsgBox("These reports could not be read:" & strNotRead, MsgBoxStyle.Exclamation, "Reports Not Added")
 
 
             ' Selects the last root node. An empty tree throws here, which skips the save.
             TreeView1.SelectedNode = TreeView1.Nodes(TreeView1.Nodes.Count - 1)
 
-            ' Only reached if every report loaded. Any exception ends the scan, and reports added
-            ' before it stay in the tree unsaved until the form closes.
             SaveReportsList()
         Catch ex As Exception
 
@@ -396,6 +402,7 @@ Public Class frmMain
             Dim strPathSplit() As String
             Dim strNameSplit() As String
             Dim strPath As String
+            Dim strNotRead As String = ""
             Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument
             rpt = New ReportDocument
 
@@ -407,23 +414,30 @@ Public Class frmMain
             intMax = UBound(OpenFileDialog1.FileNames)
             For i = 0 To intMax
                 strPath = OpenFileDialog1.FileNames(i)
-                rpt.Load(strPath)
+                Try
+                    rpt.Load(strPath)
 
-                strPathSplit = Split(strPath, "\")
-                ' The name is the file name up to its first dot. For example, C:\R\sales.q1.rpt
-                ' gives sales.
-                strNameSplit = Split(strPathSplit(UBound(strPathSplit)), ".")
-                If Not booParent Then
-                    TreeView1.SelectedNode.Nodes.Add(strNameSplit(0))
-                    TreeView1.SelectedNode.LastNode.Tag = strPath
-                    TreeView1.SelectedNode.LastNode.ToolTipText = rpt.DataSourceConnections(0).ServerName
-                Else
-                    TreeView1.Nodes.Add(strNameSplit(0))
-                    TreeView1.Nodes(TreeView1.Nodes.Count - 1).Tag = strPath
-                    TreeView1.Nodes(TreeView1.Nodes.Count - 1).ToolTipText = rpt.DataSourceConnections(0).ServerName
-                    TreeView1.Nodes(TreeView1.Nodes.Count - 1).ContextMenuStrip = ContextMenuStrip1
-                End If
+                    strPathSplit = Split(strPath, "\")
+                    ' The name is the file name up to its first dot. For example, C:\R\sales.q1.rpt
+                    ' gives sales.
+                    strNameSplit = Split(strPathSplit(UBound(strPathSplit)), ".")
+                    If Not booParent Then
+                        TreeView1.SelectedNode.Nodes.Add(strNameSplit(0))
+                        TreeView1.SelectedNode.LastNode.Tag = strPath
+                        If rpt.DataSourceConnections.Count > 0 Then TreeView1.SelectedNode.LastNode.ToolTipText = rpt.DataSourceConnections(0).ServerName
+                    Else
+                        TreeView1.Nodes.Add(strNameSplit(0))
+                        TreeView1.Nodes(TreeView1.Nodes.Count - 1).Tag = strPath
+                        If rpt.DataSourceConnections.Count > 0 Then TreeView1.Nodes(TreeView1.Nodes.Count - 1).ToolTipText = rpt.DataSourceConnections(0).ServerName
+                        TreeView1.Nodes(TreeView1.Nodes.Count - 1).ContextMenuStrip = ContextMenuStrip1
+                    End If
+                Catch ex As Exception
+                    ' A report that cannot be read is left out, and the other files are still added.
+                    strNotRead &= vbCrLf & strPath
+                End Try
             Next i
+            rpt.Dispose()
+            If strNotRead <> "" Then MsgBox("These reports could not be read:" & strNotRead, MsgBoxStyle.Exclamation, "Reports Not Added")
 
             ' These additions are not written to MainList.xml here. The list is saved on close.
             TreeView1.SelectedNode = TreeView1.Nodes(TreeView1.Nodes.Count - 1)

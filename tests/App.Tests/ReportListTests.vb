@@ -11,6 +11,7 @@ Public Class ReportListTests
 
     Public Sub New()
         File.Delete(listFile)
+        Reset()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -47,6 +48,13 @@ Public Class ReportListTests
         IO.File.WriteAllText(file, $"<Report Server=""{server}""><Table Name=""{name}""/><Section><Text>About {name}</Text>" &
                                    $"<Subreport Name=""Lines""><Table Name=""{name}Lines""/></Subreport></Section></Report>")
         Return file
+    End Function
+
+    ''' <summary>A report with no data connection, and a file that is not a report; gives the message that names the latter.</summary>
+    Private Function WriteOddReports() As String
+        File.WriteAllText(Path.Combine(reports, "Notes.rpt"), "<Report><Section><Text>Notes</Text></Section></Report>")
+        File.WriteAllText(Path.Combine(reports, "Broken.rpt"), "not a report")
+        Return "These reports could not be read:" & vbCrLf & Path.Combine(reports, "Broken.rpt")
     End Function
 
     Private Function Describe() As String()
@@ -148,14 +156,16 @@ Public Class ReportListTests
     Public Sub AddSingleReportsKeepsPathAndServerOfEach()
         Dim orders = WriteReport("Orders", "SALESDB")
         Dim stock = WriteReport("Stock", "STOCKDB")
+        Dim notRead = WriteOddReports()
         Start()
         MouseDownOn(Nothing)
-        Answer("Open", """Orders.rpt"" ""Stock.rpt""")
+        Answer("Open", """Orders.rpt"" ""Broken.rpt"" ""Notes.rpt"" ""Stock.rpt""") : Answer("OK")
         form.AddSingleReportToFolderToolStripMenuItem.PerformClick()
         Dim nodes = form.TreeView1.Nodes.Cast(Of TreeNode).ToArray()
-        Assert.Equal({orders, stock}, nodes.Select(Function(n) n.Tag))
-        Assert.Equal({"SALESDB", "STOCKDB"}, nodes.Select(Function(n) n.ToolTipText))
-        Assert.EndsWith("Stock", nodes(1).Text)
+        Assert.Equal({orders, Path.Combine(reports, "Notes.rpt"), stock}, nodes.Select(Function(n) n.Tag))
+        Assert.Equal({"SALESDB", "", "STOCKDB"}, nodes.Select(Function(n) n.ToolTipText))
+        Assert.Equal(notRead, Messages.Last())
+        Assert.EndsWith("Stock", nodes(2).Text)
     End Sub
 
     <Fact>
@@ -163,19 +173,22 @@ Public Class ReportListTests
         Dim orders = WriteReport("Orders", "SALESDB")
         Dim stock = WriteReport("Stock", "STOCKDB", "old")
         File.WriteAllText(Path.Combine(reports, "notes.txt"), "not a report")
+        Dim notRead = WriteOddReports()
         Start()
         MouseDownOn(Nothing)
         form.FolderBrowserDialog1.SelectedPath = reports
         Answer("OK") : Answer("Cancel")
         form.tsmFindAllReports.PerformClick()
         Assert.Empty(form.TreeView1.Nodes)
-        Answer("OK") : Answer("No")
+        Answer("OK") : Answer("No") : Answer("OK")
         form.tsmFindAllReports.PerformClick()
-        Assert.Equal({"/Orders|" & orders & "|SALESDB|-1|-1"}, Describe())
+        Dim notes = "/Notes|" & Path.Combine(reports, "Notes.rpt") & "||-1|-1"
+        Assert.Equal({notes, "/Orders|" & orders & "|SALESDB|-1|-1"}, Describe().OrderBy(Function(n) n))
+        Assert.Equal(notRead, Messages.Last())
         form.TreeView1.Nodes.Clear()
-        Answer("OK") : Answer("Yes")
+        Answer("OK") : Answer("Yes") : Answer("OK")
         form.tsmFindAllReports.PerformClick()
-        Assert.Equal({"/Stock|" & stock & "|STOCKDB|-1|-1", "/Orders|" & orders & "|SALESDB|-1|-1"}, Describe())
+        Assert.Equal({notes, "/Orders|" & orders & "|SALESDB|-1|-1", "/Stock|" & stock & "|STOCKDB|-1|-1"}, Describe().OrderBy(Function(n) n))
         Assert.Contains(stock, File.ReadAllText(listFile))
     End Sub
 
