@@ -82,13 +82,16 @@ Public Class frmMain
 
 
     End Sub
+    ''' <summary>True when the list file could not be read; it is then not saved over until a list is loaded.</summary>
+    Private booListNotRead As Boolean
     Private Sub SaveReportsList()
 
         Try
+            If booListNotRead Then Exit Sub
 
             TreeViewDataAccess.SaveTreeViewData(TreeView1, App_Path() & "MainList.xml")
         Catch ex As Exception
-
+            MsgBox("The reports list could not be saved: " & ex.Message, MsgBoxStyle.Exclamation, "Reports List")
         End Try
     End Sub
     ''' <summary>
@@ -102,7 +105,8 @@ Public Class frmMain
                 TreeViewDataAccess.LoadTreeViewData(TreeView1, App_Path() & "MainList.xml")
             End If
         Catch ex As Exception
-
+            booListNotRead = True
+            MsgBox("The reports list could not be read: " & ex.Message & vbCrLf & "It is not saved over until a reports list is loaded.", MsgBoxStyle.Exclamation, "Reports List")
         End Try
     End Sub
     Private Sub tsmFindAllReports_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmFindAllReports.Click
@@ -476,7 +480,7 @@ Public Class frmMain
                 TreeViewDataAccess.SaveTreeViewData(TreeView1, SaveFileDialog1.FileName)
             End If
         Catch ex As Exception
-
+            MsgBox("The reports list could not be saved: " & ex.Message, MsgBoxStyle.Exclamation, "Reports List")
 
         End Try
     End Sub
@@ -489,9 +493,10 @@ Public Class frmMain
             If OpenFileDialog1.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
 
                 TreeViewDataAccess.LoadTreeViewData(TreeView1, OpenFileDialog1.FileName)
+                booListNotRead = False
             End If
-        Catch
-
+        Catch ex As Exception
+            MsgBox("The reports list could not be loaded: " & ex.Message, MsgBoxStyle.Exclamation, "Reports List")
 
         End Try
     End Sub

@@ -113,6 +113,22 @@ Public Class ReportListTests
         Assert.True(File.Exists(listFile))
         Start()
         Assert.Equal(sample, Describe())
+        form.Close()
+        ' A list that cannot be read is told of, and not saved over.
+        File.WriteAllText(listFile, "not a list")
+        Answer("OK") : Answer("OK")
+        Start()
+        form.Close()
+        Assert.Equal("not a list", File.ReadAllText(listFile))
+        Assert.StartsWith("The reports list could not be read", Messages(1))
+        ' A list that cannot be written is told of.
+        File.Delete(listFile)
+        Directory.CreateDirectory(listFile)
+        Start()
+        Answer("OK")
+        form.Close()
+        Directory.Delete(listFile)
+        Assert.StartsWith("The reports list could not be saved", Messages.Last())
     End Sub
 
     <Fact>
@@ -133,9 +149,10 @@ Public Class ReportListTests
         Dim other = WriteReport("Orders", "SALESDB")
         Start()
         AddSampleNodes()
-        Answer("Open", "Orders.rpt")
+        Answer("Open", "Orders.rpt") : Answer("OK")
         form.RestoreReportsListToolStripMenuItem.PerformClick()
         Assert.Equal(sample, Describe())
+        Assert.StartsWith("The reports list could not be loaded", Messages.Last())
     End Sub
 
     <Fact>
