@@ -542,7 +542,11 @@ Public Class frmMain
         Try
             ' Mono's TabControl fails to remove a page that holds the focus, so the tabs take it first.
             TabControl1.Focus()
+            Dim tbsp As TabPage = TabControl1.SelectedTab
             TabControl1.TabPages.Remove(TabControl1.SelectedTab)
+            ' The tab's viewer and its report are released with it.
+            CType(tbsp.Controls(0), CrystalReportViewer).ReportSource.Dispose()
+            tbsp.Dispose()
 
         Catch ex As Exception
 
@@ -636,7 +640,12 @@ Public Class frmMain
 
 
         Catch ex As Exception
-
+            ' A report that fails to load or show leaves no tab, and the wait ends.
+            TabControl1.TabPages.Remove(tbsp)
+            Me.Cursor = Cursors.Default
+            Timer1.Enabled = False
+            ToolStripProgressBar1.Visible = False
+            ToolStripProgressBar1.Value = 0
         End Try
 
 

@@ -328,8 +328,13 @@ Public Class ReportListTests
         AddReportToView()
         PressKey(Keys.Enter)
         PressKey(Keys.Enter)
+        Dim viewer = CType(form.TabControl1.SelectedTab.Controls(0), CrystalReportViewer)
+        Dim report = CType(viewer.ReportSource, ReportDocument)
+        Dim reportDisposed = False
+        AddHandler report.Disposed, Sub() reportDisposed = True
         form.CloseTab.PerformClick()
         Assert.Equal(1, form.TabControl1.TabCount)
+        Assert.True(viewer.IsDisposed AndAlso reportDisposed)
         Assert.True(form.TabControl1.SelectedIndex < form.TabControl1.TabCount)
     End Sub
 
