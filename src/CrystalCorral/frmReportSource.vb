@@ -17,6 +17,8 @@ Public Class frmReportSource
         Dim strSource As String = frmMain.TreeView1.SelectedNode.ToolTipText.ToString
         RemoveHandler cbDSN.SelectedIndexChanged, AddressOf cbDSN_SelectedIndexChanged
         Call LoadDSNList()
+        ' No DSN stays selected, so picking any one of them, the first too, sets it.
+        Me.cbDSN.SelectedIndex = -1
         Me.cbDSN.Text = strSource
         AddHandler cbDSN.SelectedIndexChanged, AddressOf cbDSN_SelectedIndexChanged
 
@@ -28,15 +30,17 @@ Public Class frmReportSource
             Me.cbDSN.Items.Clear()
             Dim reg As RegistryKey
             reg = Registry.LocalMachine.OpenSubKey("SOFTWARE\ODBC\ODBC.INI\ODBC Data Sources")
+            Using reg
 
-            Dim sKey As String
-            ' Only machine-wide system DSNs are listed; each value name under this key is a DSN
-            ' name.
-            For Each sKey In reg.GetValueNames
-                Me.cbDSN.Items.Add(sKey)
-            Next
+                Dim sKey As String
+                ' Only machine-wide system DSNs are listed; each value name under this key is a DSN
+                ' name.
+                For Each sKey In reg.GetValueNames
+                    Me.cbDSN.Items.Add(sKey)
+                Next
+            End Using
             ' Sorted is on, so this picks the alphabetically first DSN; frmReportSource_Load then
-            ' shows the node's own source in its place. A missing key or an empty list throws here,
+            ' clears it and shows the node's own source in its place. A missing key or an empty list throws here,
             ' and the list stays empty.
             Me.cbDSN.SelectedItem = Me.cbDSN.Items(0) 'set the 1st item of the drop down list as the selected item
         Catch ex As Exception

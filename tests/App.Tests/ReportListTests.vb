@@ -224,9 +224,9 @@ Public Class ReportListTests
             Assert.Equal({"ARCHIVE", "WAREHOUSE"}, dialog.cbDSN.Items.Cast(Of String))
             Assert.Equal("SALESDB", dialog.cbDSN.Text)
             Assert.Equal("SALESDB", orders.ToolTipText)
-            dialog.cbDSN.SelectedItem = "WAREHOUSE"
-            Assert.Equal("WAREHOUSE", orders.ToolTipText)
-            Assert.Equal("WAREHOUSE:/reports/Orders.rpt", form.ToolStripStatusLabel3.Text)
+            dialog.cbDSN.SelectedItem = "ARCHIVE"
+            Assert.Equal("ARCHIVE", orders.ToolTipText)
+            Assert.Equal("ARCHIVE:/reports/Orders.rpt", form.ToolStripStatusLabel3.Text)
         End Using
     End Sub
 
