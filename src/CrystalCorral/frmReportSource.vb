@@ -40,8 +40,8 @@ Public Class frmReportSource
                 Next
             End Using
             ' Sorted is on, so this picks the alphabetically first DSN; frmReportSource_Load then
-            ' clears it and shows the node's own source in its place. A missing key or an empty list throws here,
-            ' and the list stays empty.
+            ' clears it and shows the node's own source in its place. A missing key or an empty list
+            ' throws here, and the list stays empty.
             Me.cbDSN.SelectedItem = Me.cbDSN.Items(0) 'set the 1st item of the drop down list as the selected item
         Catch ex As Exception
 
