@@ -444,10 +444,9 @@ namespace CrystalCorral
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				var withEventsField__AddCurrentTabToolStripMenuItem = _AddCurrentTabToolStripMenuItem;
-				if (withEventsField__AddCurrentTabToolStripMenuItem is not null)
+				if (_AddCurrentTabToolStripMenuItem is not null)
 				{
-					withEventsField__AddCurrentTabToolStripMenuItem.Click -= AddCurrentTabToolStripMenuItem_Click;
+					_AddCurrentTabToolStripMenuItem.Click -= AddCurrentTabToolStripMenuItem_Click;
 				}
 				_AddCurrentTabToolStripMenuItem = value;
 				if (_AddCurrentTabToolStripMenuItem is not null)
@@ -468,10 +467,9 @@ namespace CrystalCorral
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				var withEventsField__CloseTabToolStripMenuItem = _CloseTabToolStripMenuItem;
-				if (withEventsField__CloseTabToolStripMenuItem is not null)
+				if (_CloseTabToolStripMenuItem is not null)
 				{
-					withEventsField__CloseTabToolStripMenuItem.Click -= CloseTabToolStripMenuItem_Click;
+					_CloseTabToolStripMenuItem.Click -= CloseTabToolStripMenuItem_Click;
 				}
 				_CloseTabToolStripMenuItem = value;
 				if (_CloseTabToolStripMenuItem is not null)
@@ -492,10 +490,9 @@ namespace CrystalCorral
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				var withEventsField__OpenReportToolStripMenuItem = _OpenReportToolStripMenuItem;
-				if (withEventsField__OpenReportToolStripMenuItem is not null)
+				if (_OpenReportToolStripMenuItem is not null)
 				{
-					withEventsField__OpenReportToolStripMenuItem.Click -= OpenReportToolStripMenuItem_Click;
+					_OpenReportToolStripMenuItem.Click -= OpenReportToolStripMenuItem_Click;
 				}
 				_OpenReportToolStripMenuItem = value;
 				if (_OpenReportToolStripMenuItem is not null)
@@ -531,10 +528,9 @@ namespace CrystalCorral
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				var withEventsField__DeleteFromFavoritesToolStripMenuItem = _DeleteFromFavoritesToolStripMenuItem;
-				if (withEventsField__DeleteFromFavoritesToolStripMenuItem is not null)
+				if (_DeleteFromFavoritesToolStripMenuItem is not null)
 				{
-					withEventsField__DeleteFromFavoritesToolStripMenuItem.Click -= DeleteFromFavoritesToolStripMenuItem_Click;
+					_DeleteFromFavoritesToolStripMenuItem.Click -= DeleteFromFavoritesToolStripMenuItem_Click;
 				}
 				_DeleteFromFavoritesToolStripMenuItem = value;
 				if (_DeleteFromFavoritesToolStripMenuItem is not null)
@@ -570,10 +566,9 @@ namespace CrystalCorral
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				var withEventsField__CloseAllReportsToolStripMenuItem = _CloseAllReportsToolStripMenuItem;
-				if (withEventsField__CloseAllReportsToolStripMenuItem is not null)
+				if (_CloseAllReportsToolStripMenuItem is not null)
 				{
-					withEventsField__CloseAllReportsToolStripMenuItem.Click -= CloseAllReportsToolStripMenuItem_Click;
+					_CloseAllReportsToolStripMenuItem.Click -= CloseAllReportsToolStripMenuItem_Click;
 				}
 				_CloseAllReportsToolStripMenuItem = value;
 				if (_CloseAllReportsToolStripMenuItem is not null)
@@ -744,10 +739,9 @@ namespace CrystalCorral
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				var withEventsField__OpenToolStripMenuItem = _OpenToolStripMenuItem;
-				if (withEventsField__OpenToolStripMenuItem is not null)
+				if (_OpenToolStripMenuItem is not null)
 				{
-					withEventsField__OpenToolStripMenuItem.Click -= OpenToolStripMenuItem_Click;
+					_OpenToolStripMenuItem.Click -= OpenToolStripMenuItem_Click;
 				}
 				_OpenToolStripMenuItem = value;
 				if (_OpenToolStripMenuItem is not null)
@@ -768,10 +762,9 @@ namespace CrystalCorral
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				var withEventsField__CloseToolStripMenuItem = _CloseToolStripMenuItem;
-				if (withEventsField__CloseToolStripMenuItem is not null)
+				if (_CloseToolStripMenuItem is not null)
 				{
-					withEventsField__CloseToolStripMenuItem.Click -= CloseToolStripMenuItem_Click;
+					_CloseToolStripMenuItem.Click -= CloseToolStripMenuItem_Click;
 				}
 				_CloseToolStripMenuItem = value;
 				if (_CloseToolStripMenuItem is not null)
@@ -792,10 +785,9 @@ namespace CrystalCorral
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				var withEventsField__CloseAllToolStripMenuItem = _CloseAllToolStripMenuItem;
-				if (withEventsField__CloseAllToolStripMenuItem is not null)
+				if (_CloseAllToolStripMenuItem is not null)
 				{
-					withEventsField__CloseAllToolStripMenuItem.Click -= CloseAllToolStripMenuItem_Click;
+					_CloseAllToolStripMenuItem.Click -= CloseAllToolStripMenuItem_Click;
 				}
 				_CloseAllToolStripMenuItem = value;
 				if (_CloseAllToolStripMenuItem is not null)
@@ -831,10 +823,9 @@ namespace CrystalCorral
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				var withEventsField__AboutToolStripMenuItem = _AboutToolStripMenuItem;
-				if (withEventsField__AboutToolStripMenuItem is not null)
+				if (_AboutToolStripMenuItem is not null)
 				{
-					withEventsField__AboutToolStripMenuItem.Click -= AboutToolStripMenuItem_Click;
+					_AboutToolStripMenuItem.Click -= AboutToolStripMenuItem_Click;
 				}
 				_AboutToolStripMenuItem = value;
 				if (_AboutToolStripMenuItem is not null)
@@ -900,10 +891,9 @@ namespace CrystalCorral
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				var withEventsField__TabControl1 = _TabControl1;
-				if (withEventsField__TabControl1 is not null)
+				if (_TabControl1 is not null)
 				{
-					withEventsField__TabControl1.DoubleClick -= TabControl1_DoubleClick;
+					_TabControl1.DoubleClick -= TabControl1_DoubleClick;
 				}
 				_TabControl1 = value;
 				if (_TabControl1 is not null)
@@ -924,10 +914,9 @@ namespace CrystalCorral
 			[MethodImpl(MethodImplOptions.Synchronized)]
 			set
 			{
-				var withEventsField__OpenAllFavoToolStripMenuItem = _OpenAllFavoToolStripMenuItem;
-				if (withEventsField__OpenAllFavoToolStripMenuItem is not null)
+				if (_OpenAllFavoToolStripMenuItem is not null)
 				{
-					withEventsField__OpenAllFavoToolStripMenuItem.Click -= OpenAllFavoToolStripMenuItem_Click;
+					_OpenAllFavoToolStripMenuItem.Click -= OpenAllFavoToolStripMenuItem_Click;
 				}
 				_OpenAllFavoToolStripMenuItem = value;
 				if (_OpenAllFavoToolStripMenuItem is not null)
@@ -1037,7 +1026,6 @@ namespace CrystalCorral
 			}
 			catch (Exception ex)
 			{
-                ex = null;
             }
 		}
 
@@ -1088,7 +1076,6 @@ namespace CrystalCorral
         }
         catch (Exception ex)
         {
-            ex = null;
         }
 
     }
@@ -1118,9 +1105,8 @@ namespace CrystalCorral
                     fCount = fCount - 1;
                 }
 
-                int j = 0;
                 int fileCount = Information.UBound(reports, 1);
-                int fCounter = j;
+                int fCounter = 0;
                 while (fCounter <= fileCount)
                 {
                     if (!OnFavList(reports[fCounter]))
@@ -1137,7 +1123,6 @@ namespace CrystalCorral
         }
         catch (Exception ex)
         {
-            ex = null;
         }
     }
 
@@ -1157,7 +1142,6 @@ namespace CrystalCorral
         }
         catch (Exception ex)
         {
-            ex = null;
         }
 
     }
@@ -1185,7 +1169,6 @@ namespace CrystalCorral
         }
         catch (Exception ex)
         {
-            ex = null;
         }
     }
 
@@ -1303,7 +1286,6 @@ namespace CrystalCorral
         }
         catch (Exception ex)
         {
-            ex = null;
         }
     }
 
@@ -1327,7 +1309,6 @@ namespace CrystalCorral
         }
         catch (Exception ex)
         {
-            ex = null;
         }
     }
 
@@ -1346,7 +1327,6 @@ namespace CrystalCorral
         }
         catch (Exception ex)
         {
-            ex = null;
         }
     }
 
@@ -1366,7 +1346,6 @@ namespace CrystalCorral
         }
         catch (Exception ex)
         {
-            ex = null;
         }
     }
 }
