@@ -335,17 +335,17 @@ Public Class frmMain
         Try
             If e.Data.GetDataPresent("System.Windows.Forms.TreeNode", True) Then
                 targetView = CType(sender, TreeView)
-                targetPoint = CType(sender, TreeView).PointToClient(New Point(e.X, e.Y))
+                targetPoint = targetView.PointToClient(New Point(e.X, e.Y))
                 selectNode = targetView.GetNodeAt(targetPoint)
 
-                If Not CType(targetView, Object) Is CType(selectNode, Object) Then
+                If Not targetView Is selectNode Then
                     targetView.SelectedNode = selectNode
                     dragNode = CType(e.Data.GetData("System.Windows.Forms.TreeNode"), TreeNode)
                     ' Walks up from the drop target through its parents. If the dragged node is
                     ' found, the drop would put a node inside itself or its own child, so it is
                     ' refused.
                     Do Until selectNode Is Nothing
-                        If CType(selectNode, Object) Is CType(dragNode, Object) Then
+                        If selectNode Is dragNode Then
                             e.Effect = DragDropEffects.None
                             Exit Sub
                         End If
