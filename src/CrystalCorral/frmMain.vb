@@ -528,7 +528,7 @@ Public Class frmMain
 
             ' Loops the bar: at the default maximum of 100 and step of 10, it fills every 10
             ' ticks, which is 200 ms at the 20 ms interval.
-            If ToolStripProgressBar1.Value = 100 Then
+            If ToolStripProgressBar1.Value = ToolStripProgressBar1.Maximum Then
                 ToolStripProgressBar1.Value = 0
             End If
             ToolStripProgressBar1.PerformStep()
