@@ -339,7 +339,8 @@ Public Class frmMain
                 selectNode = targetView.GetNodeAt(targetPoint)
 
                 If Not targetView Is selectNode Then
-                    targetView.SelectedNode = selectNode
+                    ' Mono's TreeView throws on a later mouse move if SelectedNode is Nothing during a drag.
+                    If selectNode IsNot Nothing Then targetView.SelectedNode = selectNode
                     dragNode = CType(e.Data.GetData("System.Windows.Forms.TreeNode"), TreeNode)
                     ' Walks up from the drop target through its parents. If the dragged node is
                     ' found, the drop would put a node inside itself or its own child, so it is
@@ -368,9 +369,9 @@ Public Class frmMain
                 Dim targetView As TreeView
                 targetView = CType(sender, TreeView)
                 dragNode = CType(e.Data.GetData("System.Windows.Forms.TreeNode"), TreeNode)
-                ' The target is the node that DragOver last selected. Nothing means the drop was
-                ' on empty space, and the node goes to the root.
-                targetNode = targetView.SelectedNode
+                ' The target is the node at the drop point. Nothing means the drop was on empty
+                ' space, and the node goes to the root.
+                targetNode = targetView.GetNodeAt(targetView.PointToClient(New Point(e.X, e.Y)))
 
                 ' A TreeNode can belong to only one collection, so it must leave its old parent
                 ' before it is added again.

@@ -87,9 +87,9 @@ Public Class ReportListTests
         Return node.Bounds.Location + New Drawing.Size(2, 2)
     End Function
 
-    Private Sub MouseDownOn(ByVal node As TreeNode)
+    Private Sub MouseDownOn(ByVal node As TreeNode, Optional ByVal button As MouseButtons = MouseButtons.Right)
         Dim point = PointOn(node)
-        Raise(form.TreeView1, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, point.X, point.Y, 0))
+        Raise(form.TreeView1, "OnMouseDown", New MouseEventArgs(button, 1, point.X, point.Y, 0))
     End Sub
 
     Private Sub PressKey(ByVal key As Keys)
@@ -338,11 +338,16 @@ Public Class ReportListTests
         Assert.True(form.TabControl1.SelectedIndex < form.TabControl1.TabCount)
     End Sub
 
-    ''' <summary>Drags a node over the target (Nothing: empty space) and drops it where the tree allows.</summary>
-    Private Function DragOnto(ByVal dragged As TreeNode, ByVal target As TreeNode) As DragEventArgs
+    ''' <summary>
+    ''' Drags a node over the target (Nothing: empty space) and drops it where the tree allows.
+    ''' Pressed: the drag starts with a left press on the node, and the mouse moves off it before the drop.
+    ''' </summary>
+    Private Function DragOnto(ByVal dragged As TreeNode, ByVal target As TreeNode, Optional ByVal pressed As Boolean = False) As DragEventArgs
         Dim point = form.TreeView1.PointToScreen(PointOn(target))
         Dim drag As New DragEventArgs(New DataObject(dragged), 0, point.X, point.Y, DragDropEffects.Move, DragDropEffects.None)
+        If pressed Then MouseDownOn(dragged, MouseButtons.Left)
         Raise(form.TreeView1, "OnDragOver", drag)
+        If pressed Then Raise(form.TreeView1, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, PointOn(target).X, PointOn(target).Y, 0))
         If drag.Effect = DragDropEffects.Move Then Raise(form.TreeView1, "OnDragDrop", drag)
         Return drag
     End Function
@@ -359,6 +364,9 @@ Public Class ReportListTests
         Assert.Same(sales, orders.Parent)
         DragOnto(orders, Nothing)
         Assert.Equal({"Sales", "Orders"}, Texts(form.TreeView1.Nodes))
+        ' A user's drag begins with a left press on a node that need not be selected.
+        DragOnto(sales.Nodes(0), Nothing, True)
+        Assert.Equal({"Sales", "Orders", "Stock"}, Texts(form.TreeView1.Nodes))
     End Sub
 
     <Fact>
