@@ -343,11 +343,12 @@ Public Class ReportListTests
     ''' Pressed: the drag starts with a left press on the node, and the mouse moves off it before the drop.
     ''' </summary>
     Private Function DragOnto(ByVal dragged As TreeNode, ByVal target As TreeNode, Optional ByVal pressed As Boolean = False) As DragEventArgs
-        Dim point = form.TreeView1.PointToScreen(PointOn(target))
+        Dim client = PointOn(target)
+        Dim point = form.TreeView1.PointToScreen(client)
         Dim drag As New DragEventArgs(New DataObject(dragged), 0, point.X, point.Y, DragDropEffects.Move, DragDropEffects.None)
         If pressed Then MouseDownOn(dragged, MouseButtons.Left)
         Raise(form.TreeView1, "OnDragOver", drag)
-        If pressed Then Raise(form.TreeView1, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, PointOn(target).X, PointOn(target).Y, 0))
+        If pressed Then Raise(form.TreeView1, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, client.X, client.Y, 0))
         If drag.Effect = DragDropEffects.Move Then Raise(form.TreeView1, "OnDragDrop", drag)
         Return drag
     End Function
